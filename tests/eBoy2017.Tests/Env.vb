@@ -28,15 +28,21 @@ Friend Module Env
         Directory.CreateDirectory(Path.Combine(strDir, "MsgQuee", "err"))
         Directory.CreateDirectory(Path.Combine(strDir, "Logs"))
         Dim strDb As String = Path.Combine(strDir, "eBoy2017.sdf")
-        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", strDb) With {.UseShellExecute = False, .RedirectStandardInput = True})
-        p.StandardInput.Write(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "eBoy2017.sql")) & sql)
-        p.StandardInput.Close()
-        p.WaitForExit()
+        File.WriteAllText(strDb & ".sql", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "eBoy2017.sql")) & sql)
+        Process.Start("sqlite3", """" & strDb & """ "".read " & strDb & ".sql""").WaitForExit()
         gstrDBPath = strDb
         gstrLogPath = Path.Combine(strDir, "Logs")
         gstrMsgQPath = Path.Combine(strDir, "MsgQuee")
         SaveSetting(APLI_MAKE_COM, APLICATION_NAME, REG_AGREE_KEY, "1")
         Return strDir
+    End Function
+
+    ''' <summary>The first column of the rows that sql finds in the database, one a line.</summary>
+    Public Function Query(ByVal sql As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & gstrDBPath & """ """ & sql & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+        Dim strOut As String = p.StandardOutput.ReadToEnd.Trim
+        p.WaitForExit()
+        Return strOut
     End Function
 
     ''' <summary>Runs the program from mdlMain.main, past the agreement, on the database of NewDb.</summary>

@@ -127,4 +127,23 @@ Friend Class Ui
                    Return True
                End Function
     End Function
+
+    ''' <summary>Step: the open or save dialog gets the file name strFile and Open / Save.</summary>
+    Public Shared Function ChooseFile(ByVal strFile As String) As Func(Of Ui, Form, Boolean)
+        Return Function(ui, f)
+                   If f.GetType.Name <> "DialogForm" Then Return False
+                   f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType Is GetType(ComboBox)).ElementAt(1).Text = strFile
+                   Dim btn As Button = f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+                   ui.Later(f, AddressOf btn.PerformClick)
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>A click on a grid cell, as the grid raises it (CellClick, then CellContentClick).</summary>
+    Public Shared Sub ClickCell(ByVal grid As DataGridView, ByVal strColumn As String, ByVal intRow As Integer)
+        Dim e As New DataGridViewCellEventArgs(grid.Columns(strColumn).Index, intRow)
+        For Each strEvent In {"OnCellClick", "OnCellContentClick"}
+            GetType(DataGridView).GetMethod(strEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {e})
+        Next
+    End Sub
 End Class
