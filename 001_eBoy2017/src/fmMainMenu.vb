@@ -103,7 +103,7 @@ Public Class fmMainMenu
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        System.Diagnostics.Process.Start("http://vendor.example/eboy/PaidVersionInfo.htm")
+        OpenByDesktop("http://vendor.example/eboy/PaidVersionInfo.htm")
 
     End Sub
 

@@ -26,6 +26,6 @@ Public Class frm00BASE
     End Sub
 
     Private Sub 操作マニュアルToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 操作マニュアルToolStripMenuItem.Click
-        System.Diagnostics.Process.Start(cManual)
+        OpenByDesktop(cManual)
     End Sub
 End Class

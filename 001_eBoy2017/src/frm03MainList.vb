@@ -710,10 +710,7 @@ Public Class frm03MainList
                         gstrsnd_部署 = DataGridView1.Rows(i).Cells("部署").Value
                         gstrsnd_役職 = DataGridView1.Rows(i).Cells("役職").Value
                         gstrsnd_敬称 = DataGridView1.Rows(i).Cells("敬称").Value
-                        ' The log directive built in getAcountInfo becomes the first tab-separated
-                        ' item of the recipient string, ahead of the address. In hold mode
-                        ' strSendLogPath is empty, so only the address is passed.
-                        gstrsnd_メールアドレス = UniToJis(strSendLogPath) & UniToJis(DataGridView1.Rows(i).Cells("メールアドレス").Value)
+                        gstrsnd_メールアドレス = UniToJis(DataGridView1.Rows(i).Cells("メールアドレス").Value)
                         gstrsnd_条件1 = DataGridView1.Rows(i).Cells("条件1").Value
                         gstrsnd_条件2 = DataGridView1.Rows(i).Cells("条件2").Value
                         gstrsnd_条件3 = DataGridView1.Rows(i).Cells("条件3").Value
@@ -727,6 +724,11 @@ Public Class frm03MainList
 
                         gstrsnd_Subject = UniToJis(RepMessage(txtSubject.Text))
                         gstrsnd_Message = UniToJis(RepMessage(txtMessage.Text))
+                        ' The log directive built in getAcountInfo becomes the first tab-separated
+                        ' item of the recipient string, ahead of the address, after [%メールアドレス]
+                        ' has taken the bare address. In hold mode strSendLogPath is empty, so only
+                        ' the address is passed.
+                        gstrsnd_メールアドレス = UniToJis(strSendLogPath) & gstrsnd_メールアドレス
 
                         ' A checked row with an empty address has already been counted in
                         ' intSendCnt, but it is not sent and gets no status mark. It also does not
@@ -1217,8 +1219,8 @@ Public Class frm03MainList
 
                     objWl = CreateObject("basp21")
                     '2009.07.24追加
-                    If IsNothing(gstrDBPath.ToString) = False Then
-                        strLogPath = gstrDBPath
+                    If IsNothing(gstrLogPath.ToString) = False Then
+                        strLogPath = gstrLogPath
                         If Strings.Right(strLogPath, 1) <> "\" Then
                             strLogPath = strLogPath & "\"
                         End If
@@ -1403,7 +1405,7 @@ Public Class frm03MainList
     '-----------------------------------------------------------------------------------------------------------------------------
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         If gstrMsgQPath <> "" Then
-            System.Diagnostics.Process.Start(gstrMsgQPath)
+            OpenByDesktop(gstrMsgQPath)
         Else
             MessageBox.Show("送信保留フォルダーは設定されていません。" & vbCrLf & "環境設定で設定してください。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -1435,7 +1437,7 @@ Public Class frm03MainList
     '-----------------------------------------------------------------------------------------------------------------------------
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If gstrLogPath <> "" Then
-            System.Diagnostics.Process.Start(gstrLogPath)
+            OpenByDesktop(gstrLogPath)
         Else
             MessageBox.Show("ログフォルダーは設定されていません。" & vbCrLf & "環境設定で設定してください。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

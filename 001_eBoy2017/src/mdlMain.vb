@@ -675,4 +675,16 @@ Module mdlMain
 
     End Function
 
+    ''' <summary>
+    ''' Hands a folder or a web page to the desktop's opener. Mono's shell finds no opener for such a
+    ''' name, so on Unix xdg-open itself is started with it.
+    ''' </summary>
+    Public Sub OpenByDesktop(ByVal strTarget As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & strTarget & """")
+        Else
+            System.Diagnostics.Process.Start(strTarget)
+        End If
+    End Sub
+
 End Module

@@ -146,7 +146,9 @@ Public Class belleroStreamLabel
 
 #Region "清除顯示的資訊"
     Private Sub Text_Clear()
-        While Label1.Width <= Me.Width
+        ' Mono does not measure trailing spaces, so a label of spaces alone keeps one space's width
+        ' there; as many spaces as the control has pixels are wider than it wherever spaces count.
+        While Label1.Width <= Me.Width AndAlso Label1.Text.Length <= Me.Width
             Label1.Text = Label1.Text & " "
             Me.Refresh()
         End While

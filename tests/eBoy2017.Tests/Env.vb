@@ -85,6 +85,27 @@ Friend Module Env
             Select(Function(f) MimeKit.MimeMessage.Load(f)).ToList
     End Function
 
+    Private ReadOnly strOpenedFile As New Lazy(Of String)(
+        Function()
+            ' A recording xdg-open, first on PATH (tests.runsettings): what the program hands to the
+            ' desktop's opener.
+            Dim strBin As String = Path.Combine(Home, "bin")
+            Directory.CreateDirectory(strBin)
+            File.WriteAllText(Path.Combine(strBin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & Path.Combine(Home, "opened.txt") & vbLf)
+            Process.Start("chmod", "+x " & Path.Combine(strBin, "xdg-open")).WaitForExit()
+            Return Path.Combine(Home, "opened.txt")
+        End Function)
+
+    ''' <summary>What the desktop's opener has been handed, once intCount items have arrived.</summary>
+    Public Function Opened(Optional ByVal intCount As Integer = 0) As String()
+        Dim strFile As String = strOpenedFile.Value
+        For i As Integer = 1 To 50
+            If File.Exists(strFile) AndAlso File.ReadAllLines(strFile).Length >= intCount Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return If(File.Exists(strFile), File.ReadAllLines(strFile), New String() {})
+    End Function
+
     Private Sub WaitPort(ByVal port As Integer)
         For i As Integer = 1 To 100
             Try
@@ -99,6 +120,9 @@ Friend Module Env
     End Sub
 
     Sub New()
+        ' Servers left by an earlier run that was stopped would answer in place of this run's.
+        Process.Start("pkill", "-f ""vendor.exe " & VendorPort & """").WaitForExit()
+        Process.Start("pkill", "-f ""aiosmtpd -n -l 127.0.0.1:""").WaitForExit()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
                                                             StopVendor()
                                                             StopSmtp()

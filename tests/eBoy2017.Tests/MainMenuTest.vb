@@ -75,11 +75,13 @@ Public Class MainMenuTest
     End Sub
 
     <Fact>
-    Public Sub EndAsksFirstAndTheLockRegistersAndClears()
+    Public Sub PurchaseOpensThePageEndAsksFirstAndTheLockRegistersAndClears()
         Env.NewDb()
         Dim blnLocked, blnWrongKeeps, blnUnlocked As Boolean
+        Dim intOpened As Integer = Env.Opened().Length
 
         Env.Main(
+            Ui.OnForm(Of fmMainMenu)(Sub(f) f.Button7.PerformClick()),
             Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnEnd.PerformClick()),
             Ui.Answer("終了確認", DialogResult.No),
             Ui.OnForm(Of fmMainMenu)(Sub(f)
@@ -107,6 +109,8 @@ Public Class MainMenuTest
         Assert.True(blnWrongKeeps)
         Assert.True(blnUnlocked)
         Assert.Equal("", GetSetting("IPC", "eBoy", "Lock", "x"))
+        ' ライセンス版購入 (free edition) opens the vendor's page.
+        Assert.Equal({"http://vendor.example/eboy/PaidVersionInfo.htm"}, Env.Opened(intOpened + 1).Skip(intOpened))
     End Sub
 
 End Class

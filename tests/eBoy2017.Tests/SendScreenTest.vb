@@ -9,7 +9,8 @@ Public Class SendScreenTest
         " VALUES ('営業部', 'sales@example.jp', '127.0.0.1', 2525, '', '', '0', '0', 0, 0, 0, 0, '', 110, '', '');" & vbLf &
         "INSERT INTO M_アドレス帳 (姓, 名, 会社名, 役職, 敬称, メールアドレス, 条件1) VALUES ('山田', '太郎', '山田商事', '部長', '様', 'yamada@example.jp', 'A');" & vbLf &
         "INSERT INTO M_アドレス帳 (姓, 名, 会社名, 役職, 敬称, メールアドレス, 条件1) VALUES ('佐藤', '花子', '佐藤工業', '課長', '様', 'sato@example.jp', 'B');" & vbLf &
-        "INSERT INTO M_アドレス帳 (姓, 名, 会社名, メールアドレス) VALUES ('鈴木', '一郎', '鈴木物産', 'suzuki@example.jp');" & vbLf
+        "INSERT INTO M_アドレス帳 (姓, 名, 会社名, メールアドレス) VALUES ('鈴木', '一郎', '鈴木物産', 'suzuki@example.jp');" & vbLf &
+        "INSERT INTO M_アドレス帳 (姓, 名, 部署, メールアドレス) VALUES ('高橋', '次郎', '総務部', 'takahashi@example.jp');" & vbLf
 
     Private Shared Function VendorFile(ByVal strName As String) As String
         Return File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "www", "eboy", strName))
@@ -43,8 +44,8 @@ Public Class SendScreenTest
             Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnEnd.PerformClick()),
             Ui.Answer("終了確認", DialogResult.Yes))
 
-        Assert.Equal(VendorFile("LineMessage.txt") & "|" & VendorFile("MailKokoku.txt") & "|True|sales@example.jp|0|3", strOpened)
-        Assert.Equal("111|000|111|sato@example.jp", strChecks)
+        Assert.Equal(VendorFile("LineMessage.txt") & "|" & VendorFile("MailKokoku.txt") & "|True|sales@example.jp|0|4", strOpened)
+        Assert.Equal("1111|0000|1111|sato@example.jp", strChecks)
     End Sub
 
     <Fact>

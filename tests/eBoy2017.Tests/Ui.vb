@@ -2,9 +2,8 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' Runs the program's code on a thread of its own (so each run gets fresh default forms) and
-''' answers the forms and message boxes it shows, one step after another, from a timer on that
-''' thread. A step's action runs from the message loop, not inside the timer, so it may open
+''' Runs the program's code on the UI thread and answers the forms and message boxes it shows,
+''' one step after another, from a timer on that thread. A step's action runs from the message loop, not inside the timer, so it may open
 ''' further dialogs that later steps answer.
 ''' </summary>
 Friend Class Ui
@@ -28,8 +27,28 @@ Friend Class Ui
         Return ui.Boxes
     End Function
 
-    Private Sub Start(ByVal action As Action)
+    ' One UI thread for the whole run, as a program has: Mono's WindowsFormsSynchronizationContext
+    ' posts through a control made on the first thread that uses it, so that thread must live on.
+    Private Shared ReadOnly works As New Concurrent.BlockingCollection(Of Action)
+    Private Shared ReadOnly uiThread As Thread = StartUiThread()
+
+    Private Shared Function StartUiThread() As Thread
         Dim th As New Thread(
+            Sub()
+                SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+                For Each work As Action In works.GetConsumingEnumerable()
+                    work()
+                Next
+            End Sub)
+        th.IsBackground = True
+        th.SetApartmentState(ApartmentState.STA)
+        th.Start()
+        Return th
+    End Function
+
+    Private Sub Start(ByVal action As Action)
+        Dim done As New ManualResetEventSlim
+        works.Add(
             Sub()
                 Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
                 AddHandler tm.Tick, AddressOf Tick
@@ -40,11 +59,14 @@ Friend Class Ui
                 Catch ex As Exception
                     If exFailure Is Nothing Then exFailure = ex
                 End Try
-                tm.Stop()
+                tm.Dispose()
+                ' The next run starts with new default forms, as the program does when started again.
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                    f.Dispose()
+                Next
+                done.Set()
             End Sub)
-        th.SetApartmentState(ApartmentState.STA)
-        th.Start()
-        th.Join()
+        done.Wait()
         If exFailure IsNot Nothing Then Throw New Exception("failed at step " & intStep & ": " & exFailure.Message, exFailure)
         If strFailure IsNot Nothing Then Throw New Exception(strFailure)
         If intStep < steps.Count Then Throw New Exception("step " & intStep & " was never reached; boxes: " & String.Join(" / ", Boxes))
