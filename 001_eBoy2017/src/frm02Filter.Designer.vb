@@ -145,7 +145,7 @@ Partial Class frm02Filter
         DataGridViewCellStyle10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.項目.DefaultCellStyle = DataGridViewCellStyle10
         Me.項目.HeaderText = "項目"
-        Me.項目.Items.AddRange(New Object() {"姓", "名", "会社名", "部署役職", "敬称", "メールアドレス", "条件1", "条件2", "条件3", "条件4", "条件5", "条件6", "条件7", "条件8", "条件9", "条件10"})
+        Me.項目.Items.AddRange(New Object() {"姓", "名", "会社名", "部署", "役職", "敬称", "メールアドレス", "条件1", "条件2", "条件3", "条件4", "条件5", "条件6", "条件7", "条件8", "条件9", "条件10"})
         Me.項目.Name = "項目"
         Me.項目.Width = 120
         '

@@ -243,7 +243,9 @@ Public Class frm02Filter
         MakeWhere = ""
         Try
             Dim strTemp As String = ""
-            If DataGridView1.Rows(intRowIndex).IsNewRow = True Then
+            ' A row without 項目 makes no condition: the new-row placeholder, and the blank row that
+            ' Mono's grid keeps beside the bound ones.
+            If DataGridView1.Rows(intRowIndex).IsNewRow = True OrElse DataGridView1.Rows(intRowIndex).Cells("項目").Value Is Nothing Then
                 Exit Function
             End If
             ' Row 0 gets no connector. A later row with no AND/OR chosen is joined with AND, the
