@@ -9,6 +9,11 @@ Public Class FilterTest
         CType(f.DataGridView1.DataSource, DataSet).Tables("M_Filter").Rows.Add(Nothing, Nothing, Nothing, strAndOr, strItem, strCond, strValue)
     End Sub
 
+    ' The saved filter chosen from the list, as a click on it does.
+    Private Shared Sub Choose(ByVal f As frm02Filter, ByVal strName As String)
+        f.cmbFilterName.SelectedIndex = Names(f).Split(","c).ToList.IndexOf(strName)
+    End Sub
+
     Private Shared Function Names(ByVal f As frm02Filter) As String
         Return String.Join(",", CType(f.cmbFilterName.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
     End Function
@@ -62,19 +67,19 @@ Public Class FilterTest
                                               f.btnOK.PerformClick()
                                           End Sub),
              Ui.OnForm(Of frm02Filter)(Sub(f)
-                                           f.cmbFilterName.SelectedValue = "取引先"
+                                           Choose(f, "取引先")
                                            strLoaded = String.Join(",", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("項目").Value).Where(Function(v) v IsNot Nothing))
                                            f.Button2.PerformClick()
                                        End Sub)},
             {Ui.OnForm(Of frm02Filter)(Sub(f)
-                                           f.cmbFilterName.SelectedValue = "取引先"
+                                           Choose(f, "取引先")
                                            f.Button3.PerformClick()
                                        End Sub),
              Ui.Answer("登録確認", DialogResult.Yes),
              Ui.OnForm(Of frm02Filter)(Sub(f) f.Button2.PerformClick())},
             {Ui.OnForm(Of frm02Filter)(Sub(f)
                                            strNames = Names(f)
-                                           f.cmbFilterName.SelectedValue = "取引先"
+                                           Choose(f, "取引先")
                                            f.Button5.PerformClick()
                                        End Sub),
              Ui.Answer("削除確認", DialogResult.Yes),
@@ -114,7 +119,7 @@ Public Class FilterTest
                                           End Sub),
              Ui.Answer("登録確認", DialogResult.Yes),
              Ui.OnForm(Of frm02Filter)(Sub(f)
-                                           f.cmbFilterName.SelectedValue = "取引先"
+                                           Choose(f, "取引先")
                                            f.Button2.PerformClick()
                                        End Sub)},
             {Ui.OnForm(Of frm02Filter)(Sub(f) f.Button6.PerformClick())})
