@@ -54,8 +54,8 @@ Public Class FilterTest
             {Ui.OnForm(Of frm02Filter)(Sub(f)
                                            AddCondition(f, DBNull.Value, "会社名", "含む", "商")
                                            AddCondition(f, "OR", "部署", "等しい", "総務部")
-                                           f.Button3.PerformClick()
                                        End Sub),
+             Ui.OnForm(Of frm02Filter)(Sub(f) f.Button3.PerformClick()),
              Ui.OnForm(Of frm06RegFilter)(Sub(f)
                                               f.txtRegName.Text = "新規作成"
                                               f.btnOK.PerformClick()
@@ -106,13 +106,13 @@ Public Class FilterTest
             {Ui.OnForm(Of frm02Filter)(Sub(f)
                                            AddCondition(f, DBNull.Value, "会社名", "含まない", "商")
                                            AddCondition(f, "AND", "役職", "等しい", "課長")
-                                           f.Button2.PerformClick()
-                                       End Sub)},
+                                       End Sub),
+             Ui.OnForm(Of frm02Filter)(Sub(f) f.Button2.PerformClick())},
             {Ui.OnForm(Of frm02Filter)(Sub(f) f.Button7.PerformClick())},
             {Ui.OnForm(Of frm02Filter)(Sub(f)
                                            AddCondition(f, DBNull.Value, "姓", "等しい", "鈴木")
-                                           f.Button3.PerformClick()
                                        End Sub),
+             Ui.OnForm(Of frm02Filter)(Sub(f) f.Button3.PerformClick()),
              Ui.OnForm(Of frm06RegFilter)(Sub(f)
                                               f.txtRegName.Text = "取引先"
                                               f.btnOK.PerformClick()
