@@ -10,6 +10,7 @@ Friend Class Ui
     Private ReadOnly steps As New List(Of Func(Of Form, Boolean))
     Private intStep As Integer
     Private blnPending As Boolean
+    Private lastTop As Form
     Private dtProgress As DateTime
     Private strFailure As String
     Private exFailure As Exception
@@ -74,7 +75,11 @@ Friend Class Ui
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
-        If top Is Nothing OrElse blnPending Then Return
+        ' A form counts as on top once it was so at the tick before too: a dialog that has just hidden
+        ' may not have handed back to its caller yet.
+        Dim blnSettled As Boolean = top IsNot Nothing AndAlso top Is lastTop
+        lastTop = top
+        If Not blnSettled OrElse blnPending Then Return
         If strFailure IsNot Nothing Then
             Abort(top)
         ElseIf intStep < steps.Count AndAlso steps(intStep)(top) Then
