@@ -219,7 +219,8 @@ Public Class frm02Filter
                         '現在DBは1度消えるとあらたに再生成されないので
                         QryExec(sql)
                     End If
-                    DataGridView1.Rows.RemoveAt(e.RowIndex)
+                    ' A bound row goes through its DataRowView: Mono's grid cannot remove it itself.
+                    If DataGridView1.Rows(e.RowIndex).DataBoundItem Is Nothing Then DataGridView1.Rows.RemoveAt(e.RowIndex) Else CType(DataGridView1.Rows(e.RowIndex).DataBoundItem, DataRowView).Delete()
 
                 End If
             End If

@@ -73,8 +73,10 @@ Public Class FilterTest
                                        End Sub)},
             {Ui.OnForm(Of frm02Filter)(Sub(f)
                                            Choose(f, "取引先")
-                                           f.Button3.PerformClick()
+                                           Ui.ClickCell(f.DataGridView1, "Btn", f.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("項目").Value) = "部署").Index)
                                        End Sub),
+             Ui.Answer("削除確認", DialogResult.Yes),
+             Ui.OnForm(Of frm02Filter)(Sub(f) f.Button3.PerformClick()),
              Ui.Answer("登録確認", DialogResult.Yes),
              Ui.OnForm(Of frm02Filter)(Sub(f) f.Button2.PerformClick())},
             {Ui.OnForm(Of frm02Filter)(Sub(f)
@@ -90,8 +92,8 @@ Public Class FilterTest
 
         Assert.Equal("エラー: 新規作成は予約語ですので登録名には使えません", boxes(0))
         Assert.Equal("会社名,部署", strLoaded)
-        Assert.Equal("登録確認: 作成した条件を更新して保存しますか", boxes(1))
-        Assert.Equal({"山田,高橋", "山田,高橋", "山田,高橋"}, lstListed)
+        Assert.Equal("登録確認: 作成した条件を更新して保存しますか", boxes(2))
+        Assert.Equal({"山田,高橋", "山田", "山田"}, lstListed)
         Assert.Equal("新規作成,取引先|新規作成", strNames)
         Assert.Equal("0", Env.Query("select count(*) from M_Filter"))
     End Sub

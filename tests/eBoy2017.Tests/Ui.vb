@@ -3,8 +3,8 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs the program's code on the UI thread and answers the forms and message boxes it shows,
-''' one step after another, from a timer on that thread. A step's action runs from the message loop, not inside the timer, so it may open
-''' further dialogs that later steps answer.
+''' one step after another, from a timer on that thread. A step's action runs from the message
+''' loop, not inside the timer, so it may open further dialogs that later steps answer.
 ''' </summary>
 Friend Class Ui
     Private ReadOnly steps As New List(Of Func(Of Form, Boolean))
