@@ -677,10 +677,12 @@ Module mdlMain
 
     ''' <summary>
     ''' Hands a folder or a web page to the desktop's opener. Mono's shell finds no opener for such a
-    ''' name, so on Unix xdg-open itself is started with it.
+    ''' name, so on Unix xdg-open itself is started with it, a folder's "\" turned into "/" (MONO_IOMAP
+    ''' maps them only for this program's own file calls).
     ''' </summary>
     Public Sub OpenByDesktop(ByVal strTarget As String)
         If Environment.OSVersion.Platform = PlatformID.Unix Then
+            If Not strTarget.StartsWith("http") Then strTarget = strTarget.Replace("\", "/")
             System.Diagnostics.Process.Start("xdg-open", """" & strTarget & """")
         Else
             System.Diagnostics.Process.Start(strTarget)

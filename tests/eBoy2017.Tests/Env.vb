@@ -91,7 +91,7 @@ Friend Module Env
             ' desktop's opener.
             Dim strBin As String = Path.Combine(Home, "bin")
             Directory.CreateDirectory(strBin)
-            File.WriteAllText(Path.Combine(strBin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & Path.Combine(Home, "opened.txt") & vbLf)
+            File.WriteAllText(Path.Combine(strBin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" >> " & Path.Combine(Home, "opened.txt") & vbLf)
             Process.Start("chmod", "+x " & Path.Combine(strBin, "xdg-open")).WaitForExit()
             Return Path.Combine(Home, "opened.txt")
         End Function)

@@ -20,38 +20,55 @@ Public Class MainMenuTest
     <Fact>
     Public Sub AgreeingSavesTheDefaultsMakesTheFoldersAndOpensTheMenu()
         Dim strDir As String = Env.NewDb()
-        Dim strExeDir As String = Path.GetDirectoryName(GetType(mdlMain).Assembly.Location)
-        File.Copy(Path.Combine(strDir, "eBoy2017.sdf"), Path.Combine(strExeDir, "eBoy2017.sdf"), True)
+        File.Copy(Path.Combine(strDir, "eBoy2017.sdf"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "eBoy2017.sdf"), True)
         SaveSetting(APLI_MAKE_COM, APLICATION_NAME, REG_AGREE_KEY, "0")
-        Dim strTitle As String = ""
-        Dim blnEnabled As Boolean
 
-        Env.Main(
-            Ui.OnForm(Of frmAgree)(Sub(f)
-                                       f.RadioButton2.Checked = True
-                                       f.Button1.PerformClick()
-                                   End Sub),
-            Ui.OnForm(Of fmMainMenu)(Sub(f)
-                                         strTitle = f.Text
-                                         blnEnabled = f.btnSend.Enabled And f.Button2.Enabled And f.Button3.Enabled And f.Button7.Visible
-                                         f.btnEnd.PerformClick()
-                                     End Sub),
-            Ui.Answer("終了確認", DialogResult.Yes))
+        ' Agree, quit, start again: each start is eBoy2017.exe's own, in a domain of its own, so
+        ' My.Settings goes through the shipped eBoy2017.exe.config.
+        Dim strShown As String = ""
+        For Each blnFirst As Boolean In {True, False}
+            Dim setup As New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory,
+                                                  .ConfigurationFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "eBoy2017.exe.config")}
+            Dim domain As AppDomain = AppDomain.CreateDomain("eBoy2017", Nothing, setup)
+            domain.SetData("first", blnFirst)
+            domain.DoCallBack(AddressOf StartTheExe)
+            strShown &= CStr(domain.GetData("shown"))
+        Next
 
-        Assert.Equal("eBoy2017 Version " & GetType(mdlMain).Assembly.GetName.Version.ToString & " 【フリー版】", strTitle)
-        Assert.True(blnEnabled)
+        Dim strExeDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+        Assert.Equal("eBoy2017 Version " & GetType(mdlMain).Assembly.GetName.Version.ToString & " 【フリー版】|True" &
+                     strExeDir & "\eBoy2017.sdf|" & Env.Home & "\eBoy\Logs|" & Env.Home & "\eBoy\MsgQuee|True", strShown)
         Assert.Equal("1", GetSetting(APLI_MAKE_COM, APLICATION_NAME, REG_AGREE_KEY, ""))
-        Global.eBoy2017.My.Settings.Reload()
-        Assert.Equal(strExeDir & "\eBoy2017.sdf", Global.eBoy2017.My.Settings.setDBPath)
-        Assert.Equal(Env.Home & "\eBoy\Logs", Global.eBoy2017.My.Settings.setLogPath)
-        Assert.Equal(Env.Home & "\eBoy\MsgQuee", Global.eBoy2017.My.Settings.setMsgQPath)
-        Assert.True(Global.eBoy2017.My.Settings.setChkMoveSent And Global.eBoy2017.My.Settings.setChkMoveErr)
         For Each strFolder In {"eBoy/Logs", "eBoy/MsgQuee/sent", "eBoy/MsgQuee/err", "株式会社サンプルソフト/eBoy"}
             Assert.True(Directory.Exists(Path.Combine(Env.Home, strFolder)), strFolder)
         Next
+    End Sub
 
-        ' Agreed once: the next start goes straight to the menu.
-        Env.Main(Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnEnd.PerformClick()), Ui.Answer("終了確認", DialogResult.Yes))
+    ' In the program's domain: the first start agrees and notes the menu; the next one goes straight
+    ' to the menu and notes what 環境設定 shows.
+    Private Shared Sub StartTheExe()
+        Dim strShown As String = ""
+        Dim steps As New List(Of Func(Of Ui, Form, Boolean))
+        If CBool(AppDomain.CurrentDomain.GetData("first")) Then
+            steps.Add(Ui.OnForm(Of frmAgree)(Sub(f)
+                                                 f.RadioButton2.Checked = True
+                                                 f.Button1.PerformClick()
+                                             End Sub))
+            steps.Add(Ui.OnForm(Of fmMainMenu)(Sub(f)
+                                                   strShown = f.Text & "|" & (f.btnSend.Enabled And f.Button2.Enabled And f.Button3.Enabled And f.Button7.Visible)
+                                                   f.btnEnd.PerformClick()
+                                               End Sub))
+        Else
+            steps.Add(Ui.OnForm(Of fmMainMenu)(Sub(f) f.Button6.PerformClick()))
+            steps.Add(Ui.OnForm(Of frm05Env)(Sub(f)
+                                                 strShown = f.txtDBPath.Text & "|" & f.txtLogPath.Text & "|" & f.txtMsgQPath.Text & "|" & (f.chkMoveSent.Checked And f.chkMoveErr.Checked)
+                                                 f.Button1.PerformClick()
+                                             End Sub))
+            steps.Add(Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnEnd.PerformClick()))
+        End If
+        steps.Add(Ui.Answer("終了確認", DialogResult.Yes))
+        Ui.Run(Sub() AppDomain.CurrentDomain.ExecuteAssemblyByName("eBoy2017"), steps.ToArray)
+        AppDomain.CurrentDomain.SetData("shown", strShown)
     End Sub
 
     <Fact>

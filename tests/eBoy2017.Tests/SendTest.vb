@@ -185,6 +185,11 @@ Public Class SendTest
     Public Sub TheHoldAndLogFoldersAreHandedToTheDesktop()
         Env.NewDb(SendScreenTest.Book)
         Env.StartVendor()
+        ' The folders as 同意する makes them, with the program's "\".
+        gstrLogPath = Env.Home & "\eBoy\Logs"
+        gstrMsgQPath = Env.Home & "\eBoy\MsgQuee"
+        Directory.CreateDirectory(gstrLogPath)
+        Directory.CreateDirectory(gstrMsgQPath)
         Dim intBefore As Integer = Env.Opened().Length
 
         OnSendScreen(Ui.OnForm(Of frm03MainList)(Sub(f)
@@ -192,7 +197,9 @@ Public Class SendTest
                                                      f.Button13.PerformClick()
                                                  End Sub))
 
-        Assert.Equal({gstrLogPath, gstrMsgQPath}.OrderBy(Function(s) s), Env.Opened(intBefore + 2).Skip(intBefore).OrderBy(Function(s) s))
+        Dim strOpened() As String = Env.Opened(intBefore + 2).Skip(intBefore).OrderBy(Function(s) s).ToArray
+        Assert.Equal({Path.Combine(Env.Home, "eBoy", "Logs"), Path.Combine(Env.Home, "eBoy", "MsgQuee")}, strOpened)
+        Assert.All(strOpened, Sub(s) Assert.True(Directory.Exists(s), s))
     End Sub
 
 End Class
