@@ -166,8 +166,12 @@ Public Class frm02Filter
                 da = New System.Data.SqlServerCe.SqlCeDataAdapter(cmd)
                 ds = New DataSet()
                 da.Fill(ds, "M_Filter")
-                DataGridView1.DataSource = ds
-                DataGridView1.DataMember = "M_Filter"
+                ' The rows go into the grid unbound: under Mono a grid bound to the table takes no
+                ' hand entry in its new row (entering it adds blank rows instead).
+                DataGridView1.Rows.Clear()
+                For Each dr As DataRow In ds.Tables("M_Filter").Rows
+                    DataGridView1.Rows.Add(Nothing, Nothing, dr("ID"), dr("Filter_Name"), dr("Order_No"), dr("AND_OR"), dr("項目"), dr("条件"), dr("値"))
+                Next
                 DataGridView1.Refresh()
                 cmd.Dispose()
 
@@ -219,8 +223,7 @@ Public Class frm02Filter
                         '現在DBは1度消えるとあらたに再生成されないので
                         QryExec(sql)
                     End If
-                    ' A bound row goes through its DataRowView: Mono's grid cannot remove it itself.
-                    If DataGridView1.Rows(e.RowIndex).DataBoundItem Is Nothing Then DataGridView1.Rows.RemoveAt(e.RowIndex) Else CType(DataGridView1.Rows(e.RowIndex).DataBoundItem, DataRowView).Delete()
+                    DataGridView1.Rows.RemoveAt(e.RowIndex)
 
                 End If
             End If
@@ -244,15 +247,14 @@ Public Class frm02Filter
         MakeWhere = ""
         Try
             Dim strTemp As String = ""
-            ' A row without 項目 makes no condition: the new-row placeholder, and the blank row that
-            ' Mono's grid keeps beside the bound ones.
+            ' A row without 項目 makes no condition, the new-row placeholder among them.
             If DataGridView1.Rows(intRowIndex).IsNewRow = True OrElse DataGridView1.Rows(intRowIndex).Cells("項目").Value Is Nothing Then
                 Exit Function
             End If
             ' Row 0 gets no connector. A later row with no AND/OR chosen is joined with AND, the
             ' same default RegFilter saves.
             If intRowIndex <> 0 Then
-                If IsDBNull(DataGridView1.Rows(intRowIndex).Cells("AND_OR").Value) Then
+                If IsDBNull(DataGridView1.Rows(intRowIndex).Cells("AND_OR").Value) OrElse DataGridView1.Rows(intRowIndex).Cells("AND_OR").Value Is Nothing Then
                     strTemp = "AND "
                 Else
                     strTemp = DataGridView1.Rows(intRowIndex).Cells("AND_OR").Value & " "
@@ -578,7 +580,7 @@ intOrderNo & "," & vbCrLf
                             'Order1はand_or必ず空 20131101
                             sql = sql & "''," & vbCrLf
                         Else
-                            If IsDBNull(r.Cells("And_Or").Value) Then 'And_Orのコンボボックスの空行から次行を追加すると不具合（コンボボックスが使えなくなる）のため
+                            If IsDBNull(r.Cells("And_Or").Value) OrElse r.Cells("And_Or").Value Is Nothing Then 'And_Orのコンボボックスの空行から次行を追加すると不具合（コンボボックスが使えなくなる）のため
                                 sql = sql & "'AND'," & vbCrLf
                             Else
                                 sql = sql & "'" & Replace(CType(r.Cells("And_Or").Value, String), "'", "''") & "'," & vbCrLf

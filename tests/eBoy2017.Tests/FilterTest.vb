@@ -4,9 +4,17 @@
 ''' </summary>
 Public Class FilterTest
 
-    ' A condition row typed into the grid (its bound table takes it as the grid does).
-    Private Shared Sub AddCondition(ByVal f As frm02Filter, ByVal strAndOr As Object, ByVal strItem As String, ByVal strCond As String, ByVal strValue As String)
-        CType(f.DataGridView1.DataSource, DataSet).Tables("M_Filter").Rows.Add(Nothing, Nothing, Nothing, strAndOr, strItem, strCond, strValue)
+    ' A condition entered in the grid's new row as a user does: each cell made current, edited through
+    ' its editing control (an item chosen or the text typed), the edit ended. Nothing leaves a cell as it is.
+    Private Shared Sub AddCondition(ByVal f As frm02Filter, ByVal strAndOr As String, ByVal strItem As String, ByVal strCond As String, ByVal strValue As String)
+        Dim g As DataGridView = f.DataGridView1
+        Dim intRow As Integer = g.NewRowIndex
+        For Each cell In {({"AND_OR", strAndOr}), ({"項目", strItem}), ({"条件", strCond}), ({"値", strValue})}.Where(Function(c) c(1) IsNot Nothing)
+            g.CurrentCell = g.Rows(intRow).Cells(cell(0))
+            g.BeginEdit(True)
+            If TypeOf g.EditingControl Is ComboBox Then CType(g.EditingControl, ComboBox).SelectedItem = cell(1) Else g.EditingControl.Text = cell(1)
+            g.EndEdit()
+        Next
     End Sub
 
     ' The saved filter chosen from the list, as a click on it does.
@@ -52,7 +60,7 @@ Public Class FilterTest
 
         Dim lstListed = Searches(boxes,
             {Ui.OnForm(Of frm02Filter)(Sub(f)
-                                           AddCondition(f, DBNull.Value, "会社名", "含む", "商")
+                                           AddCondition(f, Nothing, "会社名", "含む", "商")
                                            AddCondition(f, "OR", "部署", "等しい", "総務部")
                                        End Sub),
              Ui.OnForm(Of frm02Filter)(Sub(f) f.Button3.PerformClick()),
@@ -106,13 +114,13 @@ Public Class FilterTest
 
         Dim lstListed = Searches(boxes,
             {Ui.OnForm(Of frm02Filter)(Sub(f)
-                                           AddCondition(f, DBNull.Value, "会社名", "含まない", "商")
+                                           AddCondition(f, Nothing, "会社名", "含まない", "商")
                                            AddCondition(f, "AND", "役職", "等しい", "課長")
                                        End Sub),
              Ui.OnForm(Of frm02Filter)(Sub(f) f.Button2.PerformClick())},
             {Ui.OnForm(Of frm02Filter)(Sub(f) f.Button7.PerformClick())},
             {Ui.OnForm(Of frm02Filter)(Sub(f)
-                                           AddCondition(f, DBNull.Value, "姓", "等しい", "鈴木")
+                                           AddCondition(f, Nothing, "姓", "等しい", "鈴木")
                                        End Sub),
              Ui.OnForm(Of frm02Filter)(Sub(f) f.Button3.PerformClick()),
              Ui.OnForm(Of frm06RegFilter)(Sub(f)
