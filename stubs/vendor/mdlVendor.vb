@@ -44,7 +44,7 @@ Module mdlVendor
         Dim strType As String = If(strFile.EndsWith(".htm"), "text/html", "text/plain") & "; charset=utf-8"
         Dim bytHead() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 " & strStatus & vbCrLf &
             "Content-Type: " & strType & vbCrLf & "Content-Length: " & bytBody.Length & vbCrLf &
-            "Connection: close" & vbCrLf & vbCrLf)
+            "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf)
         stream.Write(bytHead, 0, bytHead.Length)
         stream.Write(bytBody, 0, bytBody.Length)
     End Sub
