@@ -203,8 +203,8 @@ Public Class frm02Filter
         Dim sql As String = ""
 
         Try
-            ' The new-row placeholder holds nothing to delete.
-            If DataGridView1.Rows(e.RowIndex).IsNewRow = True Then
+            ' A header click (row -1) and the new-row placeholder hold nothing to delete.
+            If e.RowIndex < 0 OrElse DataGridView1.Rows(e.RowIndex).IsNewRow = True Then
                 Exit Sub
             End If
 
@@ -408,6 +408,8 @@ Public Class frm02Filter
             MessageBox.Show(retError.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        ' A cancelled name or overwrite keeps the conditions on screen unsaved.
+        If retError.isCancel = True Then Exit Sub
 
         ' Rebuilt so SQLWhere matches the saved rows while the dialog stays open.
         strWhereALL.Text = ""
@@ -557,8 +559,9 @@ Public Class frm02Filter
                 Dim intOrderNo As Integer = 0
                 For Each r As DataGridViewRow In DataGridView1.Rows
                     intOrderNo = intOrderNo + 1
-                    ' Incomplete rows, the new-row placeholder among them, are not saved.
-                    If r.Cells("項目").Value Is Nothing Or r.Cells("条件").Value Is Nothing Then
+                    ' Incomplete rows, the new-row placeholder among them, are not saved. A cell
+                    ' emptied by hand holds DBNull.
+                    If IsDBNull(r.Cells("項目").Value) OrElse r.Cells("項目").Value Is Nothing OrElse IsDBNull(r.Cells("条件").Value) OrElse r.Cells("条件").Value Is Nothing Then
                         '登録しない
                     Else
                         sql = "INSERT INTO M_Filter " & vbCrLf & _
@@ -661,8 +664,8 @@ intOrderNo & "," & vbCrLf
                 Dim intRowMeisai As Integer = 0
                 For Each r As DataGridViewRow In DataGridView1.Rows
                     Dim intCell As Integer = 0
-                    If Not r.Cells("項目").Value Is Nothing Then intCell = intCell + 1
-                    If Not r.Cells("条件").Value Is Nothing Then intCell = intCell + 1
+                    If Not IsDBNull(r.Cells("項目").Value) AndAlso Not r.Cells("項目").Value Is Nothing Then intCell = intCell + 1
+                    If Not IsDBNull(r.Cells("条件").Value) AndAlso Not r.Cells("条件").Value Is Nothing Then intCell = intCell + 1
                     ' A row with only one of 項目 and 条件 is rejected; rows with neither are ignored.
                     If intCell = 1 Then
                         .isError = True

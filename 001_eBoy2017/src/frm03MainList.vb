@@ -468,8 +468,8 @@ Public Class frm03MainList
             '添付ファイル確認-本文
             stcReturnBody = chkAttachForget(gstrAttachBody, txtMessage.Text)
             ' isError here means a warning word was found in the subject or body. The prompt
-            ' appears whether or not an attachment is set.
-            If stcReturnAttach.isError Or stcReturnBody.isError Then
+            ' appears only when no attachment is set.
+            If (stcReturnAttach.isError Or stcReturnBody.isError) And Trim(txtAttachFile.Text) = "" Then
                 If MessageBox.Show("添付ファイルを確認してください。" & vbCrLf & _
                                    "このまま送信しますか？", _
                                    "添付ファイル確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
@@ -648,11 +648,15 @@ Public Class frm03MainList
             intGlosCnt = 0
 
             '一覧ステータス列クリア
-            For Each r As DataGridViewRow In DataGridView1.Rows
-                If Not r.IsNewRow Then
-                    r.Cells("sts").Value = ""
-                End If
-            Next
+            ' The grid and the text boxes belong to the UI thread, so this worker reads and writes
+            ' them through Invoke.
+            Me.Invoke(Sub()
+                          For Each r As DataGridViewRow In DataGridView1.Rows
+                              If Not r.IsNewRow Then
+                                  r.Cells("sts").Value = ""
+                              End If
+                          Next
+                      End Sub)
 
             '間隔設定
             blnIntervalSet = False
@@ -682,13 +686,15 @@ Public Class frm03MainList
 
                 '一行ずつ送信
                 For i As Integer = 0 To intRowCnt - 1
+                    ' A copy of i for the Invoke lambdas below.
+                    Dim intRow As Integer = i
                     'キャンセル処理
                     If BackgroundWorker1.CancellationPending = True Then
                         e.Cancel = True
                         Exit Sub
                     End If
 
-                    If DataGridView1.Rows(i).Cells("chk_Send").Value = True Then
+                    If Me.Invoke(Function() DataGridView1.Rows(intRow).Cells("chk_Send").Value) = True Then
 
                         intSendCnt = intSendCnt + 1
                         'SMTP 一つのセッションで送信できる最大数 gintSMTP_MailCnt達する時
@@ -704,36 +710,38 @@ Public Class frm03MainList
                         End If
 
                         '送信情報の生成
-                        gstrsnd_姓 = DataGridView1.Rows(i).Cells("姓").Value
-                        gstrsnd_名 = DataGridView1.Rows(i).Cells("名").Value
-                        gstrsnd_会社名 = DataGridView1.Rows(i).Cells("会社名").Value
-                        gstrsnd_部署 = DataGridView1.Rows(i).Cells("部署").Value
-                        gstrsnd_役職 = DataGridView1.Rows(i).Cells("役職").Value
-                        gstrsnd_敬称 = DataGridView1.Rows(i).Cells("敬称").Value
-                        gstrsnd_メールアドレス = UniToJis(DataGridView1.Rows(i).Cells("メールアドレス").Value)
-                        gstrsnd_条件1 = DataGridView1.Rows(i).Cells("条件1").Value
-                        gstrsnd_条件2 = DataGridView1.Rows(i).Cells("条件2").Value
-                        gstrsnd_条件3 = DataGridView1.Rows(i).Cells("条件3").Value
-                        gstrsnd_条件4 = DataGridView1.Rows(i).Cells("条件4").Value
-                        gstrsnd_条件5 = DataGridView1.Rows(i).Cells("条件5").Value
-                        gstrsnd_条件6 = DataGridView1.Rows(i).Cells("条件6").Value
-                        gstrsnd_条件7 = DataGridView1.Rows(i).Cells("条件7").Value
-                        gstrsnd_条件8 = DataGridView1.Rows(i).Cells("条件8").Value
-                        gstrsnd_条件9 = DataGridView1.Rows(i).Cells("条件9").Value
-                        gstrsnd_条件10 = DataGridView1.Rows(i).Cells("条件10").Value
+                        Me.Invoke(Sub()
+                                      gstrsnd_姓 = DataGridView1.Rows(intRow).Cells("姓").Value
+                                      gstrsnd_名 = DataGridView1.Rows(intRow).Cells("名").Value
+                                      gstrsnd_会社名 = DataGridView1.Rows(intRow).Cells("会社名").Value
+                                      gstrsnd_部署 = DataGridView1.Rows(intRow).Cells("部署").Value
+                                      gstrsnd_役職 = DataGridView1.Rows(intRow).Cells("役職").Value
+                                      gstrsnd_敬称 = DataGridView1.Rows(intRow).Cells("敬称").Value
+                                      gstrsnd_メールアドレス = UniToJis(DataGridView1.Rows(intRow).Cells("メールアドレス").Value)
+                                      gstrsnd_条件1 = DataGridView1.Rows(intRow).Cells("条件1").Value
+                                      gstrsnd_条件2 = DataGridView1.Rows(intRow).Cells("条件2").Value
+                                      gstrsnd_条件3 = DataGridView1.Rows(intRow).Cells("条件3").Value
+                                      gstrsnd_条件4 = DataGridView1.Rows(intRow).Cells("条件4").Value
+                                      gstrsnd_条件5 = DataGridView1.Rows(intRow).Cells("条件5").Value
+                                      gstrsnd_条件6 = DataGridView1.Rows(intRow).Cells("条件6").Value
+                                      gstrsnd_条件7 = DataGridView1.Rows(intRow).Cells("条件7").Value
+                                      gstrsnd_条件8 = DataGridView1.Rows(intRow).Cells("条件8").Value
+                                      gstrsnd_条件9 = DataGridView1.Rows(intRow).Cells("条件9").Value
+                                      gstrsnd_条件10 = DataGridView1.Rows(intRow).Cells("条件10").Value
 
-                        gstrsnd_Subject = UniToJis(RepMessage(txtSubject.Text))
-                        gstrsnd_Message = UniToJis(RepMessage(txtMessage.Text))
+                                      gstrsnd_Subject = UniToJis(RepMessage(txtSubject.Text))
+                                      gstrsnd_Message = UniToJis(RepMessage(txtMessage.Text))
+                                  End Sub)
                         ' The log directive built in getAcountInfo becomes the first tab-separated
                         ' item of the recipient string, ahead of the address, after [%メールアドレス]
                         ' has taken the bare address. In hold mode strSendLogPath is empty, so only
                         ' the address is passed.
                         gstrsnd_メールアドレス = UniToJis(strSendLogPath) & gstrsnd_メールアドレス
 
-                        ' A checked row with an empty address has already been counted in
-                        ' intSendCnt, but it is not sent and gets no status mark. It also does not
-                        ' count toward the session limit.
-                        If gstrsnd_メールアドレス <> "" Then
+                        ' A checked row with an empty address (the log directive alone) has
+                        ' already been counted in intSendCnt, but it is not sent and gets no status
+                        ' mark. It also does not count toward the session limit.
+                        If gstrsnd_メールアドレス <> UniToJis(strSendLogPath) Then
                             If gstrsnd_CC_BCC <> "" Then
                                 ' Each recipient gets the same CC/BCC tail. A row's string becomes
                                 ' [log TAB] address TAB cc TAB cc1 TAB cc2 TAB bcc TAB bcc1, so
@@ -744,15 +752,15 @@ Public Class frm03MainList
                             stcReturn = WlSend()
                             If stcReturn.isError = True Then
                                 intErrCnt = intErrCnt + 1
-                                DataGridView1.Rows(i).Cells("sts").Value = "×"
+                                Me.Invoke(Sub() DataGridView1.Rows(intRow).Cells("sts").Value = "×")
                             Else
-                                DataGridView1.Rows(i).Cells("sts").Value = "○"
+                                Me.Invoke(Sub() DataGridView1.Rows(intRow).Cells("sts").Value = "○")
                             End If
                             intGlosCnt = intGlosCnt + 1
                         End If
 
                     Else
-                        DataGridView1.Rows(i).Cells("sts").Value = "-"
+                        Me.Invoke(Sub() DataGridView1.Rows(intRow).Cells("sts").Value = "-")
                     End If
 
                     '処理状況表示
@@ -764,8 +772,8 @@ Public Class frm03MainList
                 ' CC/BCC. The body is not passed through RepMessage, so placeholders stay literal.
                 ' Attachments and the server setting still apply, so with rdoHold checked the test
                 ' mail is written to the hold folder.
-                gstrsnd_Subject = UniToJis("**テスト** " & txtSubject.Text)
-                gstrsnd_Message = UniToJis(txtMessage.Text)
+                gstrsnd_Subject = UniToJis("**テスト** " & Me.Invoke(Function() txtSubject.Text))
+                gstrsnd_Message = UniToJis(Me.Invoke(Function() txtMessage.Text))
                 gstrsnd_メールアドレス = gstrMailAdress_アドレスのみ 'テストは自身のアドレスに送る
 
                 'プログレスバー 初期表示
@@ -855,8 +863,8 @@ Public Class frm03MainList
         Dim stcReturn As stcError
         Dim stcClear As stcError
         Dim sql As String
-        Dim com As SqlCeCommand
-        Dim dr As SqlCeDataReader
+        Dim com As SqlCeCommand = Nothing
+        Dim dr As SqlCeDataReader = Nothing
         Dim strSMTP_Frm As String
         Dim lstCc As List(Of String)
         Dim strConcat As String
@@ -989,7 +997,7 @@ Public Class frm03MainList
 
             'ログ情報(TO,CC,BccのはじめにFLUSHMAILで使われる)
             If rdoSend.Checked = True Then
-                If IsNothing(gstrLogPath.ToString) = False Then
+                If gstrLogPath <> "" Then
                     ' Produces ">#log " plus the log folder, a backslash if missing, "Log" plus
                     ' yyyyMMddHHmmss, ".txt" and a trailing tab. The tab separates it from the
                     ' address that DoWork appends. One file name is used for the whole run.
@@ -1062,18 +1070,21 @@ Public Class frm03MainList
             End If
             gstrsnd_Attach = UniToJis(gstrsnd_Attach)
 
-            If gstrMailAdress Is Nothing Then
+            ' clrSendInfo leaves the address "" when no account row was read.
+            If gstrMailAdress = "" Then
                 stcReturn.isError = True
                 stcReturn.Message = "アカウント情報が取得できません"
             End If
-            dr.Close()
-            com.Dispose()
 
             Return stcReturn
         Catch ex As Exception
             stcReturn.isError = True
             stcReturn.Message = ex.Message
             Return stcReturn
+        Finally
+            ' Closed on every return, the missing-attachment one and errors among them.
+            If dr IsNot Nothing Then dr.Close()
+            If com IsNot Nothing Then com.Dispose()
         End Try
     End Function
 
@@ -1219,7 +1230,7 @@ Public Class frm03MainList
 
                     objWl = CreateObject("basp21")
                     '2009.07.24追加
-                    If IsNothing(gstrLogPath.ToString) = False Then
+                    If gstrLogPath <> "" Then
                         strLogPath = gstrLogPath
                         If Strings.Right(strLogPath, 1) <> "\" Then
                             strLogPath = strLogPath & "\"
@@ -1546,8 +1557,11 @@ Public Class frm03MainList
 
             txtSubject.Text = sr.ReadLine
             txtMessage.Text = ""
+            ' The loaded body replaces the help text, so the first entry must not clear it.
+            gstr初回オープン = "1"
             Do While (strLine IsNot Nothing)
                 strLine = sr.ReadLine
+                If strLine Is Nothing Then Exit Do
                 If txtMessage.Text <> "" Then
                     txtMessage.Text = txtMessage.Text & vbCrLf & strLine
                 Else

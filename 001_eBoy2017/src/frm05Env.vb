@@ -163,8 +163,8 @@ Public Class frm05Env
             '初期値設定
             Dim structErrDef As stcError = setCombo初期値()
 
-            ' Or evaluates both flags, and a failure in either counts as a connection error.
-            If sct添付名.isError Or structErrDef.isError Then
+            ' Or evaluates every flag, and a failure in any counts as a connection error.
+            If sct添付名.isError Or structErrDef.isError Or sct添付内容.isError Or sct添付.isError Then
                 MessageBox.Show("データベースへの接続でエラーになりました。" & vbCrLf & _
                                  "メインメニューの環境設定からデータベースの場所を正しく指定して下さい。", _
                                  "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -279,6 +279,7 @@ Public Class frm05Env
         Catch ex As Exception
             chkRegVal.isError = True
             chkRegVal.Message = ex.Message
+            MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Function
 
         End Try
@@ -304,7 +305,7 @@ Public Class frm05Env
             ' for the value to be kept.
             strSQL = strSQL & "Where キー = 'Attach' and セクション = '" & Replace(strSection, "'", "''") & "' "
 
-            QryExec(strSQL)
+            UpdAttach = QryExec(strSQL)
 
 
             Exit Function

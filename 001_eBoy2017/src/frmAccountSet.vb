@@ -11,7 +11,8 @@ Public Class frmAccountSet
     Private Sub frmAccountSet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = "【アカウント情報設定】"
         Call frmInitial()
-        Call ShowGrid()
+        Dim ret As stcError = ShowGrid()
+        If ret.isError = True Then MessageBox.Show(ret.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
     Private Sub cmbAuth_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbAuth.SelectedIndexChanged
@@ -336,11 +337,6 @@ Public Class frmAccountSet
                     Return RegCheck
                 End If
 
-                'POP認証を使用しない場合はここまでのチェックで終了
-                If blnPOP.Checked = False Then
-                    Return RegCheck
-                End If
-
                 '送信上限数のチェック
                 If strSMTP_MailCnt.Text Is Nothing Or strSMTP_MailCnt.Text = "" Then
                     strSMTP_MailCnt.Text = "0"
@@ -363,6 +359,11 @@ Public Class frmAccountSet
 
                 If chkNum(strSMTP_Interval.Text) Is Nothing Then
                     strSMTP_Interval.Text = "0"
+                End If
+
+                'POP認証を使用しない場合はここまでのチェックで終了
+                If blnPOP.Checked = False Then
+                    Return RegCheck
                 End If
 
                 '受信サーバーのチェック
@@ -498,6 +499,7 @@ Public Class frmAccountSet
                     ")"
 
                 updError = QryExec(strSQL)
+                If updError.isError = True Then Return updError
 
             Catch ex As Exception
                 .isError = True
@@ -545,6 +547,7 @@ Public Class frmAccountSet
                     "WHERE id = " & Integer.Parse(strID.Text)
 
                 updError = QryExec(strSQL)
+                If updError.isError = True Then Return updError
 
             Catch ex As Exception
                 .isError = True
@@ -590,6 +593,19 @@ Public Class frmAccountSet
                     Return UpdateData
                 End If
 
+                ' As on insert, another account may not already use the address.
+                Using cmdChk As New SqlCeCommand("SELECT COUNT(*) FROM M_アカウント情報 WHERE MailAdress = @MailAdress AND id <> @ID", cn)
+                    cmdChk.Parameters.AddWithValue("@MailAdress", strMailAdress.Text)
+                    cmdChk.Parameters.AddWithValue("@ID", Integer.Parse(strID.Text))
+                    If CInt(cmdChk.ExecuteScalar()) > 0 Then
+                        .isError = True
+                        .Message = strMailAdress.Text & "は既に登録されています。"
+                        Me.strAccountName.BackColor = Color.Yellow
+                        Me.strMailAdress.BackColor = Color.Yellow
+                        Return UpdateData
+                    End If
+                End Using
+
                 strSQL = "Update M_アカウント情報 " & vbCrLf &
                         "SET " & vbCrLf &
                         " MailAdress = '" & SqlText(strMailAdress.Text) & "'" & vbCrLf &
@@ -611,6 +627,7 @@ Public Class frmAccountSet
                         "WHERE id = " & Integer.Parse(strID.Text)
 
                 updError = QryExec(strSQL)
+                If updError.isError = True Then Return updError
 
             Catch ex As Exception
                 .isError = True

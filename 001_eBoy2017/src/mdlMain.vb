@@ -613,7 +613,9 @@ Module mdlMain
         Try
             Dim mySQL As String
             mySQL = "Select 値 FROM M_設定 Where キー = 'cmb' and セクション = '初期値' "
-            strCmbReg = ScalarExec(mySQL).Message
+            Dim stcScalar As stcError = ScalarExec(mySQL)
+            If stcScalar.isError Then Return stcScalar
+            strCmbReg = stcScalar.Message
 
 
             Return stcEr
@@ -642,7 +644,10 @@ Module mdlMain
             strAttach = ""
             ' Single quotes are doubled so the section name stays inside the SQL string literal.
             mySQL = "Select 値 FROM M_設定 Where キー = 'Attach' and セクション = '" & Replace(strSection, "'", "''") & "' "
-            strAttach = ScalarExec(mySQL).Message
+            ' On an error Message holds the error text, which is no word list.
+            With ScalarExec(mySQL)
+                If Not .isError Then strAttach = .Message
+            End With
 
             ' No matching row gives Nothing, which is turned into "".
             If IsNothing(strAttach) Then strAttach = ""

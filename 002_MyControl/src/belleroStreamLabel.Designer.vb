@@ -34,7 +34,7 @@ Partial Class belleroStreamLabel
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.None
         Me.Label1.Location = New System.Drawing.Point(0, 0)
         Me.Label1.Name = "Label1"
         Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No

@@ -85,4 +85,37 @@ Public Class AccountTest
         Assert.Equal("0", Env.Query("select count(*) from M_アカウント情報"))
     End Sub
 
+    <Fact>
+    Public Sub AnInsertOrUpdateTheDatabaseRefusesIsShownAsAnError()
+        Env.NewDb(SendScreenTest.Book &
+                  "CREATE TRIGGER 書込不可 BEFORE INSERT ON M_アカウント情報 BEGIN SELECT RAISE(ABORT, '書込不可'); END;" &
+                  "CREATE TRIGGER 更新不可 BEFORE UPDATE ON M_アカウント情報 BEGIN SELECT RAISE(ABORT, '更新不可'); END;")
+
+        Dim boxes = Env.Main(
+            Ui.OnForm(Of fmMainMenu)(Sub(f) f.Button3.PerformClick()),
+            Ui.OnForm(Of frmAccountSet)(Sub(f)
+                                            f.strAccountName.Text = "総務部"
+                                            f.strMailAdress.Text = "soumu@example.jp"
+                                            f.strSMTP_Server.Text = "127.0.0.1"
+                                            f.Button3.PerformClick()
+                                        End Sub),
+            Ui.Answer("登録確認", DialogResult.Yes),
+            Ui.Answer("エラー", DialogResult.OK),
+            Ui.OnForm(Of frmAccountSet)(Sub(f)
+                                            Ui.ClickCell(f.DataGridView1, "Button", 0)
+                                            f.strAccountName.Text = "営業一課"
+                                            f.Button4.PerformClick()
+                                        End Sub),
+            Ui.Answer("修正確認", DialogResult.Yes),
+            Ui.Answer("エラー", DialogResult.OK),
+            Ui.OnForm(Of frmAccountSet)(Sub(f) f.Button1.PerformClick()),
+            Ui.Answer("終了確認", DialogResult.Yes),
+            Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnEnd.PerformClick()),
+            Ui.Answer("終了確認", DialogResult.Yes))
+
+        Assert.Contains("書込不可", boxes(1))
+        Assert.Contains("更新不可", boxes(3))
+        Assert.Equal("営業部", Env.Query("select group_concat(Account_Name) from M_アカウント情報"))
+    End Sub
+
 End Class

@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ''' <summary>
 ''' J08: 検索 as the send screen opens it — conditions narrow the send list, and filters are saved,
 ''' loaded and deleted under names asked by frm06RegFilter.
@@ -15,6 +17,13 @@ Public Class FilterTest
             If TypeOf g.EditingControl Is ComboBox Then CType(g.EditingControl, ComboBox).SelectedItem = cell(1) Else g.EditingControl.Text = cell(1)
             g.EndEdit()
         Next
+    End Sub
+
+    ' A cell emptied as a user does it, with Ctrl+0: it then holds DBNull.
+    Private Shared Sub EmptyCell(ByVal f As frm02Filter, ByVal intRow As Integer, ByVal strColumn As String)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(intRow).Cells(strColumn)
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DataGridView1, {New KeyEventArgs(Keys.D0 Or Keys.Control)})
+        f.DataGridView1.EndEdit()
     End Sub
 
     ' The saved filter chosen from the list, as a click on it does.
@@ -136,6 +145,38 @@ Public Class FilterTest
 
         Assert.Equal("登録確認: 取引先は既に保存されています。置き換えますか", boxes(0))
         Assert.Equal({"佐藤", "山田,佐藤,鈴木,高橋", "鈴木", "鈴木"}, lstListed)
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledNameAndEmptiedCellsKeepTheConditions()
+        Env.NewDb(SendScreenTest.Book & "INSERT INTO M_Filter (Filter_Name, Order_No, AND_OR, 項目, 条件, 値) VALUES ('取引先', 1, '', '姓', '等しい', '佐藤');")
+        Env.StartVendor()
+        Dim boxes As New List(Of String)
+
+        Dim lstListed = Searches(boxes,
+            {Ui.OnForm(Of frm02Filter)(Sub(f)
+                                           AddCondition(f, Nothing, "会社名", "含む", "商")
+                                           f.Button3.PerformClick()
+                                       End Sub),
+             Ui.OnForm(Of frm06RegFilter)(Sub(f) f.btnCancel.PerformClick()),
+             Ui.OnForm(Of frm02Filter)(Sub(f) f.Button2.PerformClick())},
+            {Ui.OnForm(Of frm02Filter)(Sub(f)
+                                           Choose(f, "取引先")
+                                           AddCondition(f, "OR", "会社名", "含む", "商")
+                                           EmptyCell(f, 1, "条件")
+                                           f.Button2.PerformClick()
+                                       End Sub),
+             Ui.Answer("エラー", DialogResult.OK),
+             Ui.OnForm(Of frm02Filter)(Sub(f)
+                                           EmptyCell(f, 1, "項目")
+                                           f.Button3.PerformClick()
+                                       End Sub),
+             Ui.Answer("登録確認", DialogResult.Yes),
+             Ui.OnForm(Of frm02Filter)(Sub(f) f.Button2.PerformClick())})
+
+        Assert.Equal({"エラー: 項目、条件は入力必須です。", "登録確認: 作成した条件を更新して保存しますか", "終了確認: 終了しますか？", "終了確認: 終了しますか？"}, boxes)
+        Assert.Equal({"山田", "佐藤"}, lstListed)
+        Assert.Equal("姓", Env.Query("select group_concat(項目) from M_Filter"))
     End Sub
 
 End Class

@@ -87,6 +87,7 @@ Public Class MainMenuTest
             Ui.Answer("終了確認", DialogResult.Yes))
 
         Assert.StartsWith("エラー: データベースへの接続でエラーになりました。", boxes(0))
+        Assert.Equal("", gstrAttachSubject & gstrAttachBody)       ' no error text as warning words
         Assert.True(blnDisabled)
         Assert.True(blnEnabled)
     End Sub

@@ -7,7 +7,8 @@ Imports MimeKit
 Public Class SendTest
     Private Const Port As Integer = 2525
 
-    ' Opens the send screen with every address checked, runs act on it, then closes the program.
+    ' Opens the send screen with every address checked, runs act on it, then closes the program. The
+    ' sending worker may reach the screen's controls only through the UI thread.
     Private Shared Function OnSendScreen(ParamArray steps() As Func(Of Ui, Form, Boolean)) As List(Of String)
         Dim lst As New List(Of Func(Of Ui, Form, Boolean)) From {
             Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnSend.PerformClick()),
@@ -17,7 +18,12 @@ Public Class SendTest
         lst.Add(Ui.Answer("終了確認", DialogResult.Yes))
         lst.Add(Ui.OnForm(Of fmMainMenu)(Sub(f) f.btnEnd.PerformClick()))
         lst.Add(Ui.Answer("終了確認", DialogResult.Yes))
-        Return Env.Main(lst.ToArray)
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Return Env.Main(lst.ToArray)
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
     End Function
 
     Private Shared Function Marks(ByVal f As frm03MainList) As String
@@ -50,12 +56,12 @@ Public Class SendTest
                                         End Sub),
             Ui.ChooseFile(strAttach),
             Ui.OnForm(Of frm03MainList)(Sub(f) f.Button2.PerformClick()),
-            Ui.Answer("添付ファイル確認", DialogResult.Yes),
             Ui.Answer("メール送信/保留メール作成", DialogResult.Yes),
             Ui.Answer("処理終了", DialogResult.OK),
             Ui.OnForm(Of frm03MainList)(Sub(f) strMarks = Marks(f)))
 
-        Assert.Equal("処理終了: 送信処理が終了しました。" & vbCrLf & vbCrLf & "【送信対象件数】2 件" & vbCrLf & "【エラー　件数】0 件", boxes(2))
+        ' 資料 with a file attached asks nothing.
+        Assert.Equal("処理終了: 送信処理が終了しました。" & vbCrLf & vbCrLf & "【送信対象件数】2 件" & vbCrLf & "【エラー　件数】0 件", boxes(1))
         Assert.Equal("○○--", strMarks)
         Dim mails = Env.Received(strMaildir)
         Assert.Equal({"yamada@example.jp", "sato@example.jp"}, mails.Select(Function(m) m.To.Mailboxes.Single.Address))
@@ -83,14 +89,17 @@ Public Class SendTest
 
         Dim boxes = OnSendScreen(
             Ui.OnForm(Of frm03MainList)(Sub(f)
-                                            f.txtSubject.Text = "ご案内"
+                                            f.txtSubject.Text = "資料のご案内"
                                             f.Button2.PerformClick()
                                         End Sub),
+            Ui.Answer("添付ファイル確認", DialogResult.Yes),
             Ui.Answer("メール送信/保留メール作成", DialogResult.Yes),
             Ui.Answer("処理終了", DialogResult.OK),
             Ui.OnForm(Of frm03MainList)(Sub(f) strMarks = Marks(f)))
 
-        Assert.Equal("処理終了: 送信処理が終了しました。" & vbCrLf & vbCrLf & "【送信対象件数】4 件" & vbCrLf & "【エラー　件数】4 件", boxes(1))
+        ' 資料 with no file attached asks first.
+        Assert.Equal("添付ファイル確認: 添付ファイルを確認してください。" & vbCrLf & "このまま送信しますか？", boxes(0))
+        Assert.Equal("処理終了: 送信処理が終了しました。" & vbCrLf & vbCrLf & "【送信対象件数】4 件" & vbCrLf & "【エラー　件数】4 件", boxes(2))
         Assert.Equal("××××", strMarks)
     End Sub
 
@@ -160,6 +169,7 @@ Public Class SendTest
         Env.StartVendor()
         Dim strFile As String = Path.Combine(strDir, "文書.txt")
         Dim strLoaded As String = ""
+        gstr初回オープン = "0"     ' as each start of the program has it: the help text is still shown
 
         OnSendScreen(
             Ui.OnForm(Of frm03MainList)(Sub(f)
@@ -176,7 +186,10 @@ Public Class SendTest
                                             f.Button15.PerformClick()
                                         End Sub),
             Ui.ChooseFile(strFile),
-            Ui.OnForm(Of frm03MainList)(Sub(f) strLoaded = f.txtSubject.Text & "|" & f.txtMessage.Text.TrimEnd()))
+            Ui.OnForm(Of frm03MainList)(Sub(f)
+                                            f.ActiveControl = f.txtMessage     ' the body entered after loading
+                                            strLoaded = f.txtSubject.Text & "|" & f.txtMessage.Text
+                                        End Sub))
 
         Assert.Equal("[%姓]様 ご案内|いつもお世話になっております。" & vbCrLf & "[%会社名]", strLoaded)
     End Sub
