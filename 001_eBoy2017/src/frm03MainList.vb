@@ -29,7 +29,7 @@ Public Class frm03MainList
     ''' Mails sent since the last pause. It is compared with gintSMTP_MailCnt and reset to 0 after
     ''' each pause.
     ''' </summary>
-    Private intGlosCnt As Integer 'スログ件数
+    Private intSessionCnt As Integer 'セッション内の送信件数
     Private strSendLogPath As String 'ログフォルダパス
     Private flgSendTest As Boolean   'テスト送信フラグ
 #End Region
@@ -645,7 +645,7 @@ Public Class frm03MainList
             '初期化
             intErrCnt = 0
             intSendCnt = 0
-            intGlosCnt = 0
+            intSessionCnt = 0
 
             '一覧ステータス列クリア
             ' The grid and the text boxes belong to the UI thread, so this worker reads and writes
@@ -698,9 +698,9 @@ Public Class frm03MainList
 
                         intSendCnt = intSendCnt + 1
                         'SMTP 一つのセッションで送信できる最大数 gintSMTP_MailCnt達する時
-                        If blnIntervalSet = True AndAlso intGlosCnt >= gintSMTP_MailCnt Then
+                        If blnIntervalSet = True AndAlso intSessionCnt >= gintSMTP_MailCnt Then
                             Threading.Thread.Sleep(gintSMTP_Interval * 1000)
-                            intGlosCnt = 0
+                            intSessionCnt = 0
                             If blnPOPAuthSend Then
                                 If POPSmtp() = False Then
                                     MessageBox.Show("POP認証でエラーになりました。" & vbCrLf & "POPサーバー名,ID,パスワードを確認してください。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -756,7 +756,7 @@ Public Class frm03MainList
                             Else
                                 Me.Invoke(Sub() DataGridView1.Rows(intRow).Cells("sts").Value = "○")
                             End If
-                            intGlosCnt = intGlosCnt + 1
+                            intSessionCnt = intSessionCnt + 1
                         End If
 
                     Else
@@ -1178,9 +1178,9 @@ Public Class frm03MainList
     '-----------------------------------------------------------------------------------------------------------------------------
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim stcReturn As stcError
-        Dim QUARANIA As Integer
+        Dim intHoldCnt As Integer
         Dim objWl As Object
-        Dim strResult As Integer
+        Dim intResult As Integer
         Dim strFileName As String
 
         Dim strFolderPath As String 'FlushMail実行フォルダー
@@ -1204,18 +1204,18 @@ Public Class frm03MainList
                 ' moved into the sent and err subfolders are not counted again.
                 strFiles = System.IO.Directory.GetFiles(strFolderPath, "*.*")
 
-                QUARANIA = 0
+                intHoldCnt = 0
                 For Each strFileName In strFiles
-                    QUARANIA = QUARANIA + 1
+                    intHoldCnt = intHoldCnt + 1
                 Next
 
-                If QUARANIA = 0 Then 'strFilesのファイル数が0
+                If intHoldCnt = 0 Then 'strFilesのファイル数が0
                     MessageBox.Show("送信保留にしているメールはありません。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
 
                 '送信開始確認
-                If MessageBox.Show("送信保留にしているメールを一括で送信します。" & vbCrLf & "送信対象件数：" & String.Format("{0:#,0} 件", QUARANIA), _
+                If MessageBox.Show("送信保留にしているメールを一括で送信します。" & vbCrLf & "送信対象件数：" & String.Format("{0:#,0} 件", intHoldCnt), _
                                    "送信保留メールの送信", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                     Exit Sub
                 End If
@@ -1241,17 +1241,17 @@ Public Class frm03MainList
                     End If
                     ' FlushMail returns the number of messages processed, or a negative code. The
                     ' server argument is host:port here because getAcountInfo was called with "2".
-                    strResult = objWl.FlushMail(gstrSMTP_Server, strFolderPath, strLogPath)
+                    intResult = objWl.FlushMail(gstrSMTP_Server, strFolderPath, strLogPath)
 
                     ' A result of 0 falls into the error branch, and the Case Else leaves the
                     ' detail text empty.
-                    If strResult > 0 Then
-                        MessageBox.Show("送信が完了しました。" & vbCrLf & "処理件数：" & String.Format("{0:#,0} 件", strResult) & vbCrLf & "送信済みは保留フォルダーのサブフォルダー「sent」に" & vbCrLf & "送信エラーは「err」に保存しました。", _
+                    If intResult > 0 Then
+                        MessageBox.Show("送信が完了しました。" & vbCrLf & "処理件数：" & String.Format("{0:#,0} 件", intResult) & vbCrLf & "送信済みは保留フォルダーのサブフォルダー「sent」に" & vbCrLf & "送信エラーは「err」に保存しました。", _
                                         "正常終了", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         ' Maps FlushMail's negative return codes to messages; unlisted codes show
                         ' no detail.
-                        Select Case strResult
+                        Select Case intResult
                             Case -1
                                 strErrMessage = "ビジー。同一メールキューでFlushMailメソッド実行中。"
                             Case -18
@@ -1697,7 +1697,7 @@ Public Class frm03MainList
         Dim strFolderPath As String   'FlushMail実行フォルダー
         Dim strFiles() As String      '送信保留ファイル一覧
         Dim strFileName As String
-        Dim QUARANIA As Integer             '保留ファイルの数
+        Dim intHoldCnt As Integer             '保留ファイルの数
 
         Try
             'キューディレクトリーが存在するか否か
@@ -1709,12 +1709,12 @@ Public Class frm03MainList
             strFolderPath = gstrMsgQPath        '送信保留フォルダパス
             strFiles = System.IO.Directory.GetFiles(strFolderPath, "*.*")
 
-            QUARANIA = 0
+            intHoldCnt = 0
             For Each strFileName In strFiles
-                QUARANIA = QUARANIA + 1
+                intHoldCnt = intHoldCnt + 1
             Next
 
-            If QUARANIA = 0 Then
+            If intHoldCnt = 0 Then
                 blnResult = False
                 Exit Try
             End If
@@ -1764,17 +1764,17 @@ Public Class frm03MainList
     ' 備考   :
     '-----------------------------------------------------------------------------------------------------------------------------
     Private Function ConcatMailAddress(ByVal paraLst As List(Of String)) As String
-        Dim stcRet As String = String.Empty
+        Dim strRet As String = String.Empty
 
         ' The addresses are joined with tabs; ["a","b"] gives "a" TAB "b", and an empty list gives
         ' "".
         For cnt As Integer = 0 To paraLst.Count - 1
             If cnt <> 0 Then
-                stcRet += vbTab
+                strRet += vbTab
             End If
-            stcRet += paraLst(cnt)
+            strRet += paraLst(cnt)
         Next
-        Return stcRet
+        Return strRet
     End Function
 
 End Class

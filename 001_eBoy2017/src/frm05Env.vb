@@ -134,25 +134,25 @@ Public Class frm05Env
             gblnChkMoveSent = chkMoveSent.Checked
             gblnChkMoveErr = chkMoveErr.Checked
 
-            Dim sct添付 As stcError
-            Dim sct添付名 As stcError
-            Dim sct添付内容 As stcError
+            Dim sct添付本文 As stcError
+            Dim sct接続 As stcError
+            Dim sct添付件名 As stcError
 
 
             If cn.State = ConnectionState.Open Then CloseDB()
 
             'データベースへの接続
-            sct添付名 = ConectDB()
+            sct接続 = ConectDB()
 
-            If sct添付名.isError = False Then
+            If sct接続.isError = False Then
                 '添付指定の更新
-                sct添付内容 = UpdAttach("Subject")
+                sct添付件名 = UpdAttach("Subject")
                 ' Each global is updated only when its own UPDATE succeeded, so Subject and Body
                 ' can end up out of step.
-                If sct添付内容.isError = False Then gstrAttachSubject = txtAttchSubject.Text
+                If sct添付件名.isError = False Then gstrAttachSubject = txtAttchSubject.Text
 
-                sct添付 = UpdAttach("Body")
-                If sct添付.isError = False Then gstrAttachBody = txtAttchBody.Text
+                sct添付本文 = UpdAttach("Body")
+                If sct添付本文.isError = False Then gstrAttachBody = txtAttchBody.Text
 
                 ' The registry copy of the database path is written only after a successful
                 ' connection.
@@ -164,7 +164,7 @@ Public Class frm05Env
             Dim structErrDef As stcError = setCombo初期値()
 
             ' Or evaluates every flag, and a failure in any counts as a connection error.
-            If sct添付名.isError Or structErrDef.isError Or sct添付内容.isError Or sct添付.isError Then
+            If sct接続.isError Or structErrDef.isError Or sct添付件名.isError Or sct添付本文.isError Then
                 MessageBox.Show("データベースへの接続でエラーになりました。" & vbCrLf & _
                                  "メインメニューの環境設定からデータベースの場所を正しく指定して下さい。", _
                                  "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
