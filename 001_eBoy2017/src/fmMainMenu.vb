@@ -62,7 +62,7 @@ Public Class fmMainMenu
 
     Private Sub btnLock_Click(sender As Object, e As System.EventArgs) Handles btnLock.Click
         Dim strPs As String
-        Dim strPass As String = GetSetting("IPC", "eBoy", "Lock", "")
+        Dim strPass As String = GetSetting(APLI_MAKE_COM, APLICATION_NAME, APLICATION_LOCK, "")
 
         ' An empty stored value means unlocked, so an empty password can never be registered.
         If strPass = "" Then
@@ -72,7 +72,7 @@ Public Class fmMainMenu
                              "登録されたロックパスワードの問い合わせは受け付けておりません。", "ロックパスワード登録")
             ' Cancel or blank input returns here and leaves the menu unlocked.
             If strPs = "" Then Exit Sub
-            SaveSetting("IPC", "eBoy", "Lock", strPs)
+            SaveSetting(APLI_MAKE_COM, APLICATION_NAME, APLICATION_LOCK, strPs)
 
             btnSend.Enabled = False
             Button2.Enabled = False
@@ -87,7 +87,7 @@ Public Class fmMainMenu
                 btnSend.Enabled = True
                 Button2.Enabled = True
                 Button3.Enabled = True
-                SaveSetting("IPC", "eBoy", "Lock", "")
+                SaveSetting(APLI_MAKE_COM, APLICATION_NAME, APLICATION_LOCK, "")
             End If
 
         End If
@@ -103,7 +103,7 @@ Public Class fmMainMenu
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        OpenByDesktop("http://vendor.example/eboy/PaidVersionInfo.htm")
+        OpenByDesktop(cRestrictInfo)
 
     End Sub
 

@@ -156,7 +156,7 @@ Public Class frm05Env
 
                 ' The registry copy of the database path is written only after a successful
                 ' connection.
-                SaveSetting("IPC", "eBoy", "DBPath", gstrDBPath)
+                SaveSetting(APLI_MAKE_COM, APLICATION_NAME, APLI_DB_PATH, gstrDBPath)
             End If
 
 
