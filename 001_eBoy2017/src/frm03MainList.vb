@@ -914,7 +914,6 @@ Public Class frm03MainList
 
             com = New SqlCeCommand(sql, cn)
             com.Parameters.AddWithValue("@MailAdress", lblFromAdress.Text)
-            dr = Nothing
             ' SingleRow means that if several rows share the address, only the first is used.
             dr = com.ExecuteReader(CommandBehavior.SingleRow)
 
@@ -1024,7 +1023,6 @@ Public Class frm03MainList
 
 
             'BCC 2010.09.02
-            lstCc = New List(Of String)
             lstCc = GetMailAddress(txtBCC.Text)
             strConcat = ConcatMailAddress(lstCc)
             If Not String.IsNullOrEmpty(strConcat) Then

@@ -12,7 +12,7 @@ Module mdlMain
 
 #Region ""
     'バージョン情報　フォルダー名を設定します。
-    Public strC_アプリケーション As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name.ToString
+    Public strC_アプリケーション As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
     Public strC_バージョン As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString
 
     ''' <summary>
@@ -512,11 +512,8 @@ Module mdlMain
         Dim strProvider = "Data Source=" & gstrDBPath & ";Password=YOUR_DB_PASSWORD;Persist Security Info=True;MODE=Read Write"
 
         Try
-            Dim strConection As String = String.Empty
-            strConection = strProvider
-
             ' The path is inserted into the connection string as-is.
-            cn.ConnectionString = strConection
+            cn.ConnectionString = strProvider
 
             ' Failures are returned in stcEr, not thrown. Callers must check isError.
             Call cn.Open()
@@ -555,8 +552,7 @@ Module mdlMain
         Try
 
             cmd.Connection = cn
-            ' This replaces the command created above. The Finally block disposes the replacement.
-            cmd = New SqlCeCommand(MySQL, cn)
+            cmd.CommandText = MySQL
             cmd.ExecuteNonQuery()
 
             Return stcEr
