@@ -830,7 +830,7 @@ Public Class frm03MainList
             prmMessage = Replace(prmMessage, "[%自分メール]", gstrMailAdress_アドレスのみ)
             prmMessage = Replace(prmMessage, "[%自分]", gstrAccount_Name)
             prmMessage = Replace(prmMessage, "[%日付_西暦YYYY]", nowDateTime.Year.ToString)
-            prmMessage = Replace(prmMessage, "[%日付_西暦YY]", WLStrings.Right(nowDateTime.Year.ToString, 2))
+            prmMessage = Replace(prmMessage, "[%日付_西暦YY]", Strings.Right(nowDateTime.Year.ToString, 2))
             prmMessage = Replace(prmMessage, "[%日付_西暦]", nowDateTime.Year.ToString)
             prmMessage = Replace(prmMessage, "[%日付_元号]", WLDays.Gengo(nowDateTime))
             prmMessage = Replace(prmMessage, "[%日付_元号名]", WLDays.Gengo_N(nowDateTime))
