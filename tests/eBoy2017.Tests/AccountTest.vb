@@ -1,5 +1,5 @@
 ''' <summary>
-''' J05: 送信アカウント設定 as the main menu opens it.
+''' 送信アカウント設定 as the main menu opens it.
 ''' </summary>
 Public Class AccountTest
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J06: アドレス帳, as the main menu opens it and from the send screen's アドレス帳管理.
+''' アドレス帳, as the main menu opens it and from the send screen's アドレス帳管理.
 ''' </summary>
 Public Class AddressBookTest
 

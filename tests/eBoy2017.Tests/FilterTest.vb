@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' J08: 検索 as the send screen opens it — conditions narrow the send list, and filters are saved,
+''' 検索 as the send screen opens it — conditions narrow the send list, and filters are saved,
 ''' loaded and deleted under names asked by frm06RegFilter.
 ''' </summary>
 Public Class FilterTest

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J01–J03: the start through mdlMain.main — the terms dialog, the database, the main menu.
+''' The start through mdlMain.main — the terms dialog, the database, the main menu.
 ''' </summary>
 Public Class MainMenuTest
 

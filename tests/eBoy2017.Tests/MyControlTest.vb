@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports MyControl
 
 ''' <summary>
-''' L1, L2: the control library's two controls on a form of their own.
+''' The control library's two controls on a form of their own.
 ''' </summary>
 Public Class MyControlTest
 

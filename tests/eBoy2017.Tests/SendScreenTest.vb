@@ -1,5 +1,5 @@
 ''' <summary>
-''' J07: the send screen as the main menu opens it, with the vendor-site stand-in running or
+''' The send screen as the main menu opens it, with the vendor-site stand-in running or
 ''' stopped; and the Japanese era that its placeholders use.
 ''' </summary>
 Public Class SendScreenTest

@@ -1,7 +1,7 @@
 Imports MimeKit
 
 ''' <summary>
-''' J09–J15: composing and sending from the send screen as the main menu opens it, through the
+''' Composing and sending from the send screen as the main menu opens it, through the
 ''' mail component to a local SMTP server.
 ''' </summary>
 Public Class SendTest

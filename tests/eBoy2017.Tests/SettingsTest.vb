@@ -1,5 +1,5 @@
 ''' <summary>
-''' J04: 環境設定 as the main menu opens it, starting from a database that is missing.
+''' 環境設定 as the main menu opens it, starting from a database that is missing.
 ''' </summary>
 Public Class SettingsTest
 
