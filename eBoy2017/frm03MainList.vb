@@ -956,13 +956,13 @@ Public Class frm03MainList
                 strSMTP_Frm = dr("SMTP_SSL_TLS")
                 If strSMTP_Frm = "0" Then
                     gstrSMTP_SSL_TLS = ""
-                    gstrSMTP_SSL = False
+                    gblnSMTP_SSL = False
                 ElseIf strSMTP_Frm = "1" Then
                     gstrSMTP_SSL_TLS = "SSL"
-                    gstrSMTP_SSL = True
+                    gblnSMTP_SSL = True
                 ElseIf strSMTP_Frm = "2" Then
                     gstrSMTP_SSL_TLS = "TLS"
-                    gstrSMTP_SSL = True
+                    gblnSMTP_SSL = True
                 End If
 
                 ' Boolean.Parse accepts only True or False text, in any case. Any other stored

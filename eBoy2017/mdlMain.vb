@@ -48,7 +48,7 @@ Module mdlMain
 
     Public gstrSMTP_ID As String
     Public gstrSMTP_Auth As String
-    Public gstrSMTP_SSL As Boolean
+    Public gblnSMTP_SSL As Boolean
     Public gstrSMTP_SSL_TLS As String
     Public gblnSMTP_POPAuth As Boolean
     Public gblnSMTP_APOP As Boolean
@@ -72,7 +72,7 @@ Module mdlMain
     Public gstrMailAdress_アドレスのみ As String = ""   '2014/03/13
     Public gstr初回オープン As String = "0"                               '2014/07/25
 
-    Public gstr画面戻りFlg As Boolean = False           '2015/02/15
+    Public gbln画面戻りFlg As Boolean = False           '2015/02/15
 
     '　2018/08/20 （添付物は強制保存）　PW保護対応 
     Public txtKoukoku As String = ""
