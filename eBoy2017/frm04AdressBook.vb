@@ -192,8 +192,8 @@ Public Class frm04AdressBook
         Try
             Dim cmdGrid As New SqlCeCommand("Select ID, " & String.Join(", ", strColumns) & " From M_アドレス帳", cn)
             Dim dsGrid As New DataSet
-            Dim vwGrid As New SqlCeDataAdapter(cmdGrid)
-            vwGrid.Fill(dsGrid, "M_アドレス帳")
+            Dim adpGrid As New SqlCeDataAdapter(cmdGrid)
+            adpGrid.Fill(dsGrid, "M_アドレス帳")
 
             'グリッドに値を返す
             DataGridView1.DataSource = dsGrid

@@ -718,7 +718,7 @@ Public Class frmAccountSet
 
                 Dim cmdGrid As SqlCeCommand
                 Dim dsGrid As DataSet
-                Dim vwGrid As SqlCeDataAdapter
+                Dim adpGrid As SqlCeDataAdapter
 
                 Dim strSQL As String
 
@@ -743,11 +743,11 @@ Public Class frmAccountSet
                         " From M_アカウント情報"
 
                 cmdGrid = New SqlCeCommand(strSQL, cn)
-                vwGrid = New SqlCeDataAdapter(cmdGrid)
+                adpGrid = New SqlCeDataAdapter(cmdGrid)
                 dsGrid = New DataSet
                 ' The table name passed to Fill must equal the DataMember set below, or the grid
                 ' finds no table to show.
-                vwGrid.Fill(dsGrid, "M_アカウント情報")
+                adpGrid.Fill(dsGrid, "M_アカウント情報")
 
                 'グリッドに値を返す
                 DataGridView1.DataSource = dsGrid
